@@ -172,6 +172,7 @@ Partial Class Form1
         '
         'mainStatusStrip
         '
+        Me.mainStatusStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolStrLblWebLink, Me.toolStrLblConnectionStatus})
         Me.mainStatusStrip.Location = New System.Drawing.Point(0, 499)
         Me.mainStatusStrip.Name = "mainStatusStrip"
         Me.mainStatusStrip.Size = New System.Drawing.Size(984, 22)

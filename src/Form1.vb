@@ -229,6 +229,19 @@ Public Class Form1
             ' tmrAutoClose is stopped whenever the adapter is touched and restarted afterwards, so
             ' its 1000 ms interval counts from the last access.
             tmrAutoClose.Enabled = False
+            ' The next OpenBoard builds and configures the adapter now selected.
+            needsSpiConfiguration = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Closes the adapter a second after its last access. The next access opens it again through
+    ''' OpenBoard.
+    ''' </summary>
+    Private Sub tmrAutoClose_Tick(sender As Object, e As EventArgs) Handles tmrAutoClose.Tick
+        tmrAutoClose.Enabled = False
+        If _f1280.IsOpen() Then
+            _f1280.Close()
         End If
     End Sub
 
@@ -274,8 +287,9 @@ Public Class Form1
                     options2.FT_MODEL = FT_DEVICE.FT_DEVICE_2232H
                     options2.FT_DESCRIPTION = IDTftdi.FT_ZALNORIA_DESCRIPTION.AUTOMATIC
 
-                    ' The SPI setup flag is passed as True only on the first open. If Open throws,
-                    ' the flag stays True and the next open configures SPI again.
+                    ' The SPI setup flag is passed as True on the first open and after another
+                    ' adapter is selected. If Open throws, the flag stays True and the next open
+                    ' configures SPI again.
                     If needsSpiConfiguration Then
                         _f1280.Open(options1, options2, True)
                         ' The clock rates are pushed only once the device is open.

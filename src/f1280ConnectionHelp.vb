@@ -1,0 +1,6 @@
+Public Class f1280ConnectionHelp
+
+    Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+End Class

@@ -1,0 +1,84 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmFtdiDriverHelp
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.lblTitle = New System.Windows.Forms.Label()
+        Me.txtHelp = New System.Windows.Forms.TextBox()
+        Me.btnClose = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'lblTitle
+        '
+        Me.lblTitle.AutoSize = True
+        Me.lblTitle.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.lblTitle.Location = New System.Drawing.Point(12, 9)
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.TabIndex = 0
+        Me.lblTitle.Text = "Install IO Drivers"
+        '
+        'txtHelp
+        '
+        Me.txtHelp.Location = New System.Drawing.Point(12, 40)
+        Me.txtHelp.Multiline = True
+        Me.txtHelp.Name = "txtHelp"
+        Me.txtHelp.ReadOnly = True
+        Me.txtHelp.Size = New System.Drawing.Size(460, 180)
+        Me.txtHelp.TabIndex = 1
+        Me.txtHelp.TabStop = False
+        Me.txtHelp.Text = "The F1280 evaluation board is driven through an FT2232H USB interface board, which needs FTDI's D2XX driver." & vbCrLf & vbCrLf &
+            "1. Install FTDI's D2XX driver for this computer." & vbCrLf &
+            "2. Plug the FT2232H USB interface board into a USB port." & vbCrLf &
+            "3. Restart this application." & vbCrLf & vbCrLf &
+            "Within a few seconds the board appears by its serial number under ""USB Interface Serial Number""."
+        '
+        'btnClose
+        '
+        Me.btnClose.Location = New System.Drawing.Point(397, 230)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(75, 23)
+        Me.btnClose.TabIndex = 2
+        Me.btnClose.Text = "Close"
+        Me.btnClose.UseVisualStyleBackColor = True
+        '
+        'frmFtdiDriverHelp
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(484, 265)
+        Me.Controls.Add(Me.lblTitle)
+        Me.Controls.Add(Me.txtHelp)
+        Me.Controls.Add(Me.btnClose)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmFtdiDriverHelp"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Install IO Drivers"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents txtHelp As System.Windows.Forms.TextBox
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+End Class
