@@ -20,7 +20,6 @@ Public Class F1280Tests
         Dim b = Channel("FT01B", FT_ZALNORIA_DESCRIPTION.AUTOMATIC)
         Dim board As New F1280(a, b)
         board.Open(a, b, True)
-        board.ClockFrequencyMHz = board.WriteFrequencyMHz
         ClearPrinted()
         Return board
     End Function

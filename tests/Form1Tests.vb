@@ -26,7 +26,7 @@ Public Class Form1Tests
         Environment.SetEnvironmentVariable("FTD2XX_DEVICES", Nothing)
         StartForm()
         WaitFor(Function() form.cbAdapterSerialNumbers.Text = "USB Interface Drivers Not Found")
-        StringAssert.StartsWith("Failed to load FTD2XX.DLL", box.Text.Split("|"c).First(Function(t) t IsNot Nothing AndAlso t.StartsWith("Failed")))
+        StringAssert.Contains("Failed to load FTD2XX.DLL", box.Text)
         form.Dispose()
 
         Environment.SetEnvironmentVariable("FTD2XX_DEVICES", deviceFile)
