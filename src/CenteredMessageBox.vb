@@ -15,7 +15,7 @@ Public Class CenteredMessageBox
     End Sub
 
     Private Sub CenterBox()
-        If disposed OrElse Application.OpenForms.Count = 0 Then
+        If disposed Then
             Return
         End If
         Dim box As Form = Application.OpenForms(Application.OpenForms.Count - 1)
