@@ -232,11 +232,13 @@ Public Class F1280
     End Sub
 
     ''' <summary>
-    ''' This constructor skips CreateRegisters, CreateBitFields and the idle value setup. Registers
-    ''' and BitFields stay empty, so GetDataBindingSource throws KeyNotFoundException, and
-    ''' PORT_C_IDLE_VALUE and PORT_D_IDLE_VALUE stay 0.
+    ''' Constructor for the case when the user hands in the FTDI adapter objects. Like the other
+    ''' constructors it creates the registers, the bit fields and the idle values that Open drives.
     ''' </summary>
     Public Sub New(ByRef ftdiObject As FtdiMpsseSpi, ByRef ftdiLevShifterObject As FtdiMpsseSpi)
+        CreateRegisters()
+        CreateBitFields()
+        calculateGpioDefaultIdleValues()
         IoInterface = ftdiObject
         IoInterfaceLevShift = ftdiLevShifterObject
     End Sub
@@ -353,16 +355,17 @@ Public Class F1280
     ''' <remarks></remarks>
     Public Sub Open(ByRef ioConfiguration As FTDI_BOARD_CONFIGURATION, ByRef ioLevelShifterConfiguration As FTDI_BOARD_CONFIGURATION)
         ' The level-shifter adapter is opened before the main one here. An existing object is
-        ' replaced only if it was open, so an existing closed object keeps its old configuration
-        ' and the passed one is ignored.
+        ' closed if open and replaced, and the passed configurations are stored for Open(True).
+        Me.IoConfiguration = ioConfiguration
+        Me.IoLevelShifterConfiguration = ioLevelShifterConfiguration
         If IsNothing(IoInterfaceLevShift) Then
             IoInterfaceLevShift = New FtdiMpsseSpi(ioLevelShifterConfiguration)
         Else
             If IoInterfaceLevShift.IsOpen Then
                 IoInterfaceLevShift.Close()
                 Me.IsOpen = False
-                IoInterfaceLevShift = New FtdiMpsseSpi(ioLevelShifterConfiguration)
             End If
+            IoInterfaceLevShift = New FtdiMpsseSpi(ioLevelShifterConfiguration)
         End If
         IoInterfaceLevShift.Open()
 
@@ -372,8 +375,8 @@ Public Class F1280
             If IoInterface.IsOpen Then
                 IoInterface.Close()
                 Me.IsOpen = False
-                IoInterface = New FtdiMpsseSpi(ioConfiguration)
             End If
+            IoInterface = New FtdiMpsseSpi(ioConfiguration)
         End If
         IoInterface.Open()
 
@@ -387,7 +390,12 @@ Public Class F1280
     ''' <remarks></remarks>
     Public Sub Open(ByRef ioConfiguration As FTDI_BOARD_CONFIGURATION, ByRef ioLevelShifterConfiguration As FTDI_BOARD_CONFIGURATION, ByVal configurePort As Boolean)
         ' When configurePort is False, existing interface objects are reopened and the passed
-        ' configurations are ignored. They are used only for objects not yet created.
+        ' configurations are ignored. They are used only for objects not yet created. When it is
+        ' True, they replace the stored configurations as well.
+        If configurePort Then
+            Me.IoConfiguration = ioConfiguration
+            Me.IoLevelShifterConfiguration = ioLevelShifterConfiguration
+        End If
         If IsNothing(IoInterfaceLevShift) Then
             IoInterfaceLevShift = New FtdiMpsseSpi(ioLevelShifterConfiguration)
         Else

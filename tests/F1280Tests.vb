@@ -47,6 +47,32 @@ Public Class F1280Tests
     End Sub
 
     <Test>
+    Public Sub ABoardBuiltOnGivenAdaptersRaisesChipSelectAfterTheWord()
+        File.WriteAllLines(deviceFile, {"FT01"})
+        Dim board As New F1280(New FtdiMpsseSpi(Channel("FT01A", FT_ZALNORIA_DESCRIPTION.AUTOMATIC)), New FtdiMpsseSpi(Channel("FT01B", FT_ZALNORIA_DESCRIPTION.AUTOMATIC)))
+        board.Open()
+        board.WriteSerialByteSpi(3, 7, 3, 7, 0)
+        Assert.That(LastWrite(), [Does].EndWith("80 08 FB 87"))
+        Assert.That(board.GetDataBindingSource(board.VGA1GAIN).Count, [Is].EqualTo(4))
+    End Sub
+
+    <Test>
+    Public Sub OpeningOnOtherAdaptersUsesThemAndKeepsThemForTheNextSetUp()
+        Dim board = OpenBoard()
+        File.WriteAllLines(deviceFile, {"FT01", "FT02", "FT03"})
+        Dim openOn As New Dictionary(Of String, Action(Of FTDI_BOARD_CONFIGURATION, FTDI_BOARD_CONFIGURATION)) From {
+            {"FT02", Sub(a, b) board.Open(a, b)}, {"FT03", Sub(a, b) board.Open(a, b, True)}}
+        For Each open In openOn
+            board.Close()
+            open.Value.Invoke(Channel(open.Key & "A", FT_ZALNORIA_DESCRIPTION.AUTOMATIC), Channel(open.Key & "B", FT_ZALNORIA_DESCRIPTION.AUTOMATIC))
+            board.Close()
+            board.Open(True)
+            Assert.That(Printed(), [Does].Not.Contain("FT01A open"))
+            Assert.That(LastWrite(), [Does].StartWith("FTD2XX " & open.Key & "B write"))
+        Next
+    End Sub
+
+    <Test>
     Public Sub OnlyTheConfiguredModelAndChannelAreListedByBaseSerial()
         File.WriteAllLines(deviceFile, {"FT01", "FT02"})
         Dim listed = Function(model As FT_DEVICE, description As FT_ZALNORIA_DESCRIPTION)

@@ -17,7 +17,7 @@ Public Class Form1Tests
         Assert.That(shown, [Is].EqualTo({"18.5dB", "707mV/-3dBV", "18.5dB", "707mV/-3dBV", "VGA2 INA", "VGA Mode", "Standby"}))
         Assert.That(form.cbRegVal_VGA2AGCSet.Text, [Is].EqualTo("707mV/-3dBV"))
         Assert.That(form.cbRegDig_VGA2AGCSet.Text, [Is].EqualTo("7"))
-        Assert.That(form.mainStatusStrip.Items.Contains(form.toolStrLblConnectionStatus))
+        Assert.That(form.mainStatusStrip.Items.Contains(form.toolStrLblWebLink) AndAlso form.mainStatusStrip.Items.Contains(form.toolStrLblConnectionStatus))
     End Sub
 
     <Test>
