@@ -3,7 +3,8 @@ Imports IDTftdi
 Imports F1280.FTD2XX.FTDI
 
 ''' <summary>
-''' The rules the jobs rest on, through F1280 and FtdiMpsseSpi opened as Form1 opens them.
+''' The rules the jobs rest on, through F1280 and FtdiMpsseSpi on the driver stand-in, and the
+''' constructor and Open overloads that Form1 does not use.
 ''' </summary>
 <TestFixture>
 Public Class F1280Tests
