@@ -759,7 +759,7 @@ Public Class F1280
         ' bit 0 lands in the highest slot: vga1AGCSet fills bits 6..4 and vga2AGCSet fills bits
         ' 3..1, and vga2sw bit 0 goes to bit 0. Example: both AGC fields at 7 and vga2sw 0 gives
         ' &H80 Or &H70 Or &HE = &HFE; vga1AGCSet 1 alone sets only bit 6, giving &HC0.
-        byteArray(0) = CUInt(&H80) Or ((vga1AGCSet And &H1) << 6) Or ((vga1AGCSet And &H2) << 4) Or ((vga1AGCSet And &H4) << 2) Or ((vga2AGCSet And &H1) << 3) Or ((vga2AGCSet And &H2) << 1) Or ((vga2AGCSet And &H4) >> 1) Or (vga2sw And &H1)
+        byteArray(0) = &H80 Or ((vga1AGCSet And &H1) << 6) Or ((vga1AGCSet And &H2) << 4) Or ((vga1AGCSet And &H4) << 2) Or ((vga2AGCSet And &H1) << 3) Or ((vga2AGCSet And &H2) << 1) Or ((vga2AGCSet And &H4) >> 1) Or (vga2sw And &H1)
         ' Only the top 4 bits matter, because byteArrayLength(1) is 4 and command &H13 clocks bits
         ' out MSB first. Each gain field is mirrored the same way: vga1Gain fills bits 7..6 and
         ' vga2Gain fills bits 5..4. Example: vga1Gain 2 and vga2Gain 1 give &H40 Or &H20 = &H60;
