@@ -105,16 +105,16 @@ Public Class Form1
     ''' ValueMember so that it shows the bit key instead of the description.
     ''' </summary>
     Private Sub AddBindingToKeyAndValue(ByRef fieldName As String, ByRef cbDataSelection As ComboBox, ByRef cbFunctionalValue As ComboBox, ByRef cbDigitalValue As ComboBox)
-        Dim page = _f1280.GetDataBindingSource(fieldName)
-        cbDataSelection.DataSource = page
+        Dim fieldSource = _f1280.GetDataBindingSource(fieldName)
+        cbDataSelection.DataSource = fieldSource
         cbDataSelection.DisplayMember = "Value"
         cbDataSelection.ValueMember = "Key"
 
-        cbFunctionalValue.DataSource = page
+        cbFunctionalValue.DataSource = fieldSource
         cbFunctionalValue.DisplayMember = "Value"
         cbFunctionalValue.ValueMember = "Key"
 
-        cbDigitalValue.DataSource = page
+        cbDigitalValue.DataSource = fieldSource
         cbDigitalValue.DisplayMember = "Key"
         cbDigitalValue.ValueMember = "Value"
     End Sub
