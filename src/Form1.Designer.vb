@@ -54,17 +54,17 @@ Partial Class Form1
         Me.tabPageControlView = New System.Windows.Forms.TabPage()
         Me.TableLayoutPanel4 = New System.Windows.Forms.TableLayoutPanel()
         Me.pbBlockDiagram = New System.Windows.Forms.PictureBox()
-        Me.lblDsa1 = New System.Windows.Forms.Label()
-        Me.lblAmp1Bypass = New System.Windows.Forms.Label()
-        Me.lblDsa2 = New System.Windows.Forms.Label()
+        Me.lblVGA1AGCSet = New System.Windows.Forms.Label()
+        Me.lblVGA2Gain = New System.Windows.Forms.Label()
+        Me.lblVGA2AGCSet = New System.Windows.Forms.Label()
         Me.cbVGA1AGCSet = New System.Windows.Forms.ComboBox()
         Me.cbVGA2Gain = New System.Windows.Forms.ComboBox()
         Me.cbVGA2AGCSet = New System.Windows.Forms.ComboBox()
         Me.cbGainMode = New System.Windows.Forms.ComboBox()
         Me.cbEnable = New System.Windows.Forms.ComboBox()
-        Me.lblStandby = New System.Windows.Forms.Label()
+        Me.lblEnable = New System.Windows.Forms.Label()
         Me.Label10 = New System.Windows.Forms.Label()
-        Me.lblDsa0 = New System.Windows.Forms.Label()
+        Me.lblVGA1Gain = New System.Windows.Forms.Label()
         Me.cbVGA1Gain = New System.Windows.Forms.ComboBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.cbVGA2Sw = New System.Windows.Forms.ComboBox()
@@ -72,15 +72,15 @@ Partial Class Form1
         Me.TableLayoutPanel5 = New System.Windows.Forms.TableLayoutPanel()
         Me.cbRegDig_VGA1AGCSet = New System.Windows.Forms.ComboBox()
         Me.cbRegVal_VGA1AGCSet = New System.Windows.Forms.ComboBox()
-        Me.lblRegName_DSA1_A = New System.Windows.Forms.Label()
+        Me.lblRegName_VGA1AGCSet = New System.Windows.Forms.Label()
         Me.cbRegVal_VGA1Gain = New System.Windows.Forms.ComboBox()
-        Me.lblRegName_DSA0_A = New System.Windows.Forms.Label()
+        Me.lblRegName_VGA1Gain = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.cbRegDig_VGA1Gain = New System.Windows.Forms.ComboBox()
-        Me.lblRegName_DSA2_A = New System.Windows.Forms.Label()
-        Me.lblRegName_DSA3_A = New System.Windows.Forms.Label()
+        Me.lblRegName_VGA2Gain = New System.Windows.Forms.Label()
+        Me.lblRegName_VGA2AGCSet = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.cbRegVal_VGA2Gain = New System.Windows.Forms.ComboBox()
@@ -91,7 +91,7 @@ Partial Class Form1
         Me.cbRegDig_VGA2AGCSet = New System.Windows.Forms.ComboBox()
         Me.cbRegDig_VGA2Sw = New System.Windows.Forms.ComboBox()
         Me.cbRegDig_GainMode = New System.Windows.Forms.ComboBox()
-        Me.lblRegName_KGAIN_B = New System.Windows.Forms.Label()
+        Me.lblRegName_Enable = New System.Windows.Forms.Label()
         Me.cbRegVal_Enable = New System.Windows.Forms.ComboBox()
         Me.cbRegDig_Enable = New System.Windows.Forms.ComboBox()
         Me.btnSetDefaults = New System.Windows.Forms.Button()
@@ -405,17 +405,17 @@ Partial Class Form1
         Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 12.60301!))
         Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 12.60301!))
         Me.TableLayoutPanel4.Controls.Add(Me.pbBlockDiagram, 0, 0)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblDsa1, 1, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblAmp1Bypass, 2, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblDsa2, 3, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblVGA1AGCSet, 1, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblVGA2Gain, 2, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblVGA2AGCSet, 3, 1)
         Me.TableLayoutPanel4.Controls.Add(Me.cbVGA1AGCSet, 1, 2)
         Me.TableLayoutPanel4.Controls.Add(Me.cbVGA2Gain, 2, 2)
         Me.TableLayoutPanel4.Controls.Add(Me.cbVGA2AGCSet, 3, 2)
         Me.TableLayoutPanel4.Controls.Add(Me.cbGainMode, 5, 2)
         Me.TableLayoutPanel4.Controls.Add(Me.cbEnable, 6, 2)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblStandby, 6, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblEnable, 6, 1)
         Me.TableLayoutPanel4.Controls.Add(Me.Label10, 5, 1)
-        Me.TableLayoutPanel4.Controls.Add(Me.lblDsa0, 0, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblVGA1Gain, 0, 1)
         Me.TableLayoutPanel4.Controls.Add(Me.cbVGA1Gain, 0, 2)
         Me.TableLayoutPanel4.Controls.Add(Me.Label2, 4, 1)
         Me.TableLayoutPanel4.Controls.Add(Me.cbVGA2Sw, 4, 2)
@@ -443,38 +443,38 @@ Partial Class Form1
         Me.pbBlockDiagram.TabIndex = 7
         Me.pbBlockDiagram.TabStop = False
         '
-        'lblDsa1
+        'lblVGA1AGCSet
         '
-        Me.lblDsa1.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblDsa1.AutoSize = True
-        Me.lblDsa1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDsa1.Location = New System.Drawing.Point(114, 357)
-        Me.lblDsa1.Name = "lblDsa1"
-        Me.lblDsa1.Size = New System.Drawing.Size(91, 13)
-        Me.lblDsa1.TabIndex = 2
-        Me.lblDsa1.Text = "VGA1 AGC Set"
+        Me.lblVGA1AGCSet.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblVGA1AGCSet.AutoSize = True
+        Me.lblVGA1AGCSet.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblVGA1AGCSet.Location = New System.Drawing.Point(114, 357)
+        Me.lblVGA1AGCSet.Name = "lblVGA1AGCSet"
+        Me.lblVGA1AGCSet.Size = New System.Drawing.Size(91, 13)
+        Me.lblVGA1AGCSet.TabIndex = 2
+        Me.lblVGA1AGCSet.Text = "VGA1 AGC Set"
         '
-        'lblAmp1Bypass
+        'lblVGA2Gain
         '
-        Me.lblAmp1Bypass.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblAmp1Bypass.AutoSize = True
-        Me.lblAmp1Bypass.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblAmp1Bypass.Location = New System.Drawing.Point(237, 357)
-        Me.lblAmp1Bypass.Name = "lblAmp1Bypass"
-        Me.lblAmp1Bypass.Size = New System.Drawing.Size(69, 13)
-        Me.lblAmp1Bypass.TabIndex = 3
-        Me.lblAmp1Bypass.Text = "VGA2 Gain"
+        Me.lblVGA2Gain.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblVGA2Gain.AutoSize = True
+        Me.lblVGA2Gain.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblVGA2Gain.Location = New System.Drawing.Point(237, 357)
+        Me.lblVGA2Gain.Name = "lblVGA2Gain"
+        Me.lblVGA2Gain.Size = New System.Drawing.Size(69, 13)
+        Me.lblVGA2Gain.TabIndex = 3
+        Me.lblVGA2Gain.Text = "VGA2 Gain"
         '
-        'lblDsa2
+        'lblVGA2AGCSet
         '
-        Me.lblDsa2.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblDsa2.AutoSize = True
-        Me.lblDsa2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDsa2.Location = New System.Drawing.Point(338, 357)
-        Me.lblDsa2.Name = "lblDsa2"
-        Me.lblDsa2.Size = New System.Drawing.Size(91, 13)
-        Me.lblDsa2.TabIndex = 4
-        Me.lblDsa2.Text = "VGA2 AGC Set"
+        Me.lblVGA2AGCSet.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblVGA2AGCSet.AutoSize = True
+        Me.lblVGA2AGCSet.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblVGA2AGCSet.Location = New System.Drawing.Point(338, 357)
+        Me.lblVGA2AGCSet.Name = "lblVGA2AGCSet"
+        Me.lblVGA2AGCSet.Size = New System.Drawing.Size(91, 13)
+        Me.lblVGA2AGCSet.TabIndex = 4
+        Me.lblVGA2AGCSet.Text = "VGA2 AGC Set"
         '
         'cbVGA1AGCSet
         '
@@ -531,16 +531,16 @@ Partial Class Form1
         Me.cbEnable.Size = New System.Drawing.Size(80, 21)
         Me.cbEnable.TabIndex = 21
         '
-        'lblStandby
+        'lblEnable
         '
-        Me.lblStandby.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblStandby.AutoSize = True
-        Me.lblStandby.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblStandby.Location = New System.Drawing.Point(677, 357)
-        Me.lblStandby.Name = "lblStandby"
-        Me.lblStandby.Size = New System.Drawing.Size(46, 13)
-        Me.lblStandby.TabIndex = 20
-        Me.lblStandby.Text = "Enable"
+        Me.lblEnable.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblEnable.AutoSize = True
+        Me.lblEnable.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblEnable.Location = New System.Drawing.Point(677, 357)
+        Me.lblEnable.Name = "lblEnable"
+        Me.lblEnable.Size = New System.Drawing.Size(46, 13)
+        Me.lblEnable.TabIndex = 20
+        Me.lblEnable.Text = "Enable"
         '
         'Label10
         '
@@ -553,16 +553,16 @@ Partial Class Form1
         Me.Label10.TabIndex = 23
         Me.Label10.Text = "Gain Mode"
         '
-        'lblDsa0
+        'lblVGA1Gain
         '
-        Me.lblDsa0.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblDsa0.AutoSize = True
-        Me.lblDsa0.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDsa0.Location = New System.Drawing.Point(13, 357)
-        Me.lblDsa0.Name = "lblDsa0"
-        Me.lblDsa0.Size = New System.Drawing.Size(69, 13)
-        Me.lblDsa0.TabIndex = 1
-        Me.lblDsa0.Text = "VGA1 Gain"
+        Me.lblVGA1Gain.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblVGA1Gain.AutoSize = True
+        Me.lblVGA1Gain.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblVGA1Gain.Location = New System.Drawing.Point(13, 357)
+        Me.lblVGA1Gain.Name = "lblVGA1Gain"
+        Me.lblVGA1Gain.Size = New System.Drawing.Size(69, 13)
+        Me.lblVGA1Gain.TabIndex = 1
+        Me.lblVGA1Gain.Text = "VGA1 Gain"
         '
         'cbVGA1Gain
         '
@@ -618,15 +618,15 @@ Partial Class Form1
         Me.TableLayoutPanel5.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 112.0!))
         Me.TableLayoutPanel5.Controls.Add(Me.cbRegDig_VGA1AGCSet, 2, 2)
         Me.TableLayoutPanel5.Controls.Add(Me.cbRegVal_VGA1AGCSet, 1, 2)
-        Me.TableLayoutPanel5.Controls.Add(Me.lblRegName_DSA1_A, 0, 2)
+        Me.TableLayoutPanel5.Controls.Add(Me.lblRegName_VGA1AGCSet, 0, 2)
         Me.TableLayoutPanel5.Controls.Add(Me.cbRegVal_VGA1Gain, 1, 1)
-        Me.TableLayoutPanel5.Controls.Add(Me.lblRegName_DSA0_A, 0, 1)
+        Me.TableLayoutPanel5.Controls.Add(Me.lblRegName_VGA1Gain, 0, 1)
         Me.TableLayoutPanel5.Controls.Add(Me.Label5, 0, 0)
         Me.TableLayoutPanel5.Controls.Add(Me.Label6, 1, 0)
         Me.TableLayoutPanel5.Controls.Add(Me.Label7, 2, 0)
         Me.TableLayoutPanel5.Controls.Add(Me.cbRegDig_VGA1Gain, 2, 1)
-        Me.TableLayoutPanel5.Controls.Add(Me.lblRegName_DSA2_A, 0, 3)
-        Me.TableLayoutPanel5.Controls.Add(Me.lblRegName_DSA3_A, 0, 4)
+        Me.TableLayoutPanel5.Controls.Add(Me.lblRegName_VGA2Gain, 0, 3)
+        Me.TableLayoutPanel5.Controls.Add(Me.lblRegName_VGA2AGCSet, 0, 4)
         Me.TableLayoutPanel5.Controls.Add(Me.Label3, 0, 5)
         Me.TableLayoutPanel5.Controls.Add(Me.Label4, 0, 6)
         Me.TableLayoutPanel5.Controls.Add(Me.cbRegVal_VGA2Gain, 1, 3)
@@ -637,7 +637,7 @@ Partial Class Form1
         Me.TableLayoutPanel5.Controls.Add(Me.cbRegDig_VGA2AGCSet, 2, 4)
         Me.TableLayoutPanel5.Controls.Add(Me.cbRegDig_VGA2Sw, 2, 5)
         Me.TableLayoutPanel5.Controls.Add(Me.cbRegDig_GainMode, 2, 6)
-        Me.TableLayoutPanel5.Controls.Add(Me.lblRegName_KGAIN_B, 0, 7)
+        Me.TableLayoutPanel5.Controls.Add(Me.lblRegName_Enable, 0, 7)
         Me.TableLayoutPanel5.Controls.Add(Me.cbRegVal_Enable, 1, 7)
         Me.TableLayoutPanel5.Controls.Add(Me.cbRegDig_Enable, 2, 7)
         Me.TableLayoutPanel5.Dock = System.Windows.Forms.DockStyle.Fill
@@ -680,15 +680,15 @@ Partial Class Form1
         Me.cbRegVal_VGA1AGCSet.Size = New System.Drawing.Size(98, 21)
         Me.cbRegVal_VGA1AGCSet.TabIndex = 16
         '
-        'lblRegName_DSA1_A
+        'lblRegName_VGA1AGCSet
         '
-        Me.lblRegName_DSA1_A.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblRegName_DSA1_A.AutoSize = True
-        Me.lblRegName_DSA1_A.Location = New System.Drawing.Point(200, 57)
-        Me.lblRegName_DSA1_A.Name = "lblRegName_DSA1_A"
-        Me.lblRegName_DSA1_A.Size = New System.Drawing.Size(117, 13)
-        Me.lblRegName_DSA1_A.TabIndex = 6
-        Me.lblRegName_DSA1_A.Text = "VGA1 AGC SETPOINT"
+        Me.lblRegName_VGA1AGCSet.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblRegName_VGA1AGCSet.AutoSize = True
+        Me.lblRegName_VGA1AGCSet.Location = New System.Drawing.Point(200, 57)
+        Me.lblRegName_VGA1AGCSet.Name = "lblRegName_VGA1AGCSet"
+        Me.lblRegName_VGA1AGCSet.Size = New System.Drawing.Size(117, 13)
+        Me.lblRegName_VGA1AGCSet.TabIndex = 6
+        Me.lblRegName_VGA1AGCSet.Text = "VGA1 AGC SETPOINT"
         '
         'cbRegVal_VGA1Gain
         '
@@ -699,15 +699,15 @@ Partial Class Form1
         Me.cbRegVal_VGA1Gain.Size = New System.Drawing.Size(100, 21)
         Me.cbRegVal_VGA1Gain.TabIndex = 0
         '
-        'lblRegName_DSA0_A
+        'lblRegName_VGA1Gain
         '
-        Me.lblRegName_DSA0_A.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblRegName_DSA0_A.AutoSize = True
-        Me.lblRegName_DSA0_A.Location = New System.Drawing.Point(227, 30)
-        Me.lblRegName_DSA0_A.Name = "lblRegName_DSA0_A"
-        Me.lblRegName_DSA0_A.Size = New System.Drawing.Size(64, 13)
-        Me.lblRegName_DSA0_A.TabIndex = 2
-        Me.lblRegName_DSA0_A.Text = "VGA1 GAIN"
+        Me.lblRegName_VGA1Gain.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblRegName_VGA1Gain.AutoSize = True
+        Me.lblRegName_VGA1Gain.Location = New System.Drawing.Point(227, 30)
+        Me.lblRegName_VGA1Gain.Name = "lblRegName_VGA1Gain"
+        Me.lblRegName_VGA1Gain.Size = New System.Drawing.Size(64, 13)
+        Me.lblRegName_VGA1Gain.TabIndex = 2
+        Me.lblRegName_VGA1Gain.Text = "VGA1 GAIN"
         '
         'Label5
         '
@@ -754,25 +754,25 @@ Partial Class Form1
         Me.cbRegDig_VGA1Gain.Size = New System.Drawing.Size(104, 21)
         Me.cbRegDig_VGA1Gain.TabIndex = 30
         '
-        'lblRegName_DSA2_A
+        'lblRegName_VGA2Gain
         '
-        Me.lblRegName_DSA2_A.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblRegName_DSA2_A.AutoSize = True
-        Me.lblRegName_DSA2_A.Location = New System.Drawing.Point(227, 84)
-        Me.lblRegName_DSA2_A.Name = "lblRegName_DSA2_A"
-        Me.lblRegName_DSA2_A.Size = New System.Drawing.Size(64, 13)
-        Me.lblRegName_DSA2_A.TabIndex = 8
-        Me.lblRegName_DSA2_A.Text = "VGA2 GAIN"
+        Me.lblRegName_VGA2Gain.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblRegName_VGA2Gain.AutoSize = True
+        Me.lblRegName_VGA2Gain.Location = New System.Drawing.Point(227, 84)
+        Me.lblRegName_VGA2Gain.Name = "lblRegName_VGA2Gain"
+        Me.lblRegName_VGA2Gain.Size = New System.Drawing.Size(64, 13)
+        Me.lblRegName_VGA2Gain.TabIndex = 8
+        Me.lblRegName_VGA2Gain.Text = "VGA2 GAIN"
         '
-        'lblRegName_DSA3_A
+        'lblRegName_VGA2AGCSet
         '
-        Me.lblRegName_DSA3_A.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblRegName_DSA3_A.AutoSize = True
-        Me.lblRegName_DSA3_A.Location = New System.Drawing.Point(200, 111)
-        Me.lblRegName_DSA3_A.Name = "lblRegName_DSA3_A"
-        Me.lblRegName_DSA3_A.Size = New System.Drawing.Size(117, 13)
-        Me.lblRegName_DSA3_A.TabIndex = 9
-        Me.lblRegName_DSA3_A.Text = "VGA2 AGC SETPOINT"
+        Me.lblRegName_VGA2AGCSet.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblRegName_VGA2AGCSet.AutoSize = True
+        Me.lblRegName_VGA2AGCSet.Location = New System.Drawing.Point(200, 111)
+        Me.lblRegName_VGA2AGCSet.Name = "lblRegName_VGA2AGCSet"
+        Me.lblRegName_VGA2AGCSet.Size = New System.Drawing.Size(117, 13)
+        Me.lblRegName_VGA2AGCSet.TabIndex = 9
+        Me.lblRegName_VGA2AGCSet.Text = "VGA2 AGC SETPOINT"
         '
         'Label3
         '
@@ -866,15 +866,15 @@ Partial Class Form1
         Me.cbRegDig_GainMode.Size = New System.Drawing.Size(104, 21)
         Me.cbRegDig_GainMode.TabIndex = 36
         '
-        'lblRegName_KGAIN_B
+        'lblRegName_Enable
         '
-        Me.lblRegName_KGAIN_B.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.lblRegName_KGAIN_B.AutoSize = True
-        Me.lblRegName_KGAIN_B.Location = New System.Drawing.Point(217, 192)
-        Me.lblRegName_KGAIN_B.Name = "lblRegName_KGAIN_B"
-        Me.lblRegName_KGAIN_B.Size = New System.Drawing.Size(84, 13)
-        Me.lblRegName_KGAIN_B.TabIndex = 26
-        Me.lblRegName_KGAIN_B.Text = "ENABLE (GPIO)"
+        Me.lblRegName_Enable.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.lblRegName_Enable.AutoSize = True
+        Me.lblRegName_Enable.Location = New System.Drawing.Point(217, 192)
+        Me.lblRegName_Enable.Name = "lblRegName_Enable"
+        Me.lblRegName_Enable.Size = New System.Drawing.Size(84, 13)
+        Me.lblRegName_Enable.TabIndex = 26
+        Me.lblRegName_Enable.Text = "ENABLE (GPIO)"
         '
         'cbRegVal_Enable
         '
@@ -964,10 +964,10 @@ Partial Class Form1
     Friend WithEvents tabPageControlView As System.Windows.Forms.TabPage
     Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents pbBlockDiagram As System.Windows.Forms.PictureBox
-    Friend WithEvents lblDsa0 As System.Windows.Forms.Label
-    Friend WithEvents lblDsa1 As System.Windows.Forms.Label
-    Friend WithEvents lblAmp1Bypass As System.Windows.Forms.Label
-    Friend WithEvents lblDsa2 As System.Windows.Forms.Label
+    Friend WithEvents lblVGA1Gain As System.Windows.Forms.Label
+    Friend WithEvents lblVGA1AGCSet As System.Windows.Forms.Label
+    Friend WithEvents lblVGA2Gain As System.Windows.Forms.Label
+    Friend WithEvents lblVGA2AGCSet As System.Windows.Forms.Label
     Friend WithEvents cbVGA1Gain As System.Windows.Forms.ComboBox
     Friend WithEvents cbVGA1AGCSet As System.Windows.Forms.ComboBox
     Friend WithEvents cbVGA2Gain As System.Windows.Forms.ComboBox
@@ -975,19 +975,19 @@ Partial Class Form1
     Friend WithEvents tabPageRegisterView As System.Windows.Forms.TabPage
     Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents cbRegVal_VGA1Gain As System.Windows.Forms.ComboBox
-    Friend WithEvents lblRegName_DSA0_A As System.Windows.Forms.Label
+    Friend WithEvents lblRegName_VGA1Gain As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents lblRegName_DSA3_A As System.Windows.Forms.Label
-    Friend WithEvents lblRegName_DSA2_A As System.Windows.Forms.Label
-    Friend WithEvents lblRegName_DSA1_A As System.Windows.Forms.Label
+    Friend WithEvents lblRegName_VGA2AGCSet As System.Windows.Forms.Label
+    Friend WithEvents lblRegName_VGA2Gain As System.Windows.Forms.Label
+    Friend WithEvents lblRegName_VGA1AGCSet As System.Windows.Forms.Label
     Friend WithEvents cbRegVal_Enable As System.Windows.Forms.ComboBox
     Friend WithEvents cbRegVal_VGA2Sw As System.Windows.Forms.ComboBox
     Friend WithEvents cbRegVal_VGA2AGCSet As System.Windows.Forms.ComboBox
     Friend WithEvents cbRegVal_VGA2Gain As System.Windows.Forms.ComboBox
     Friend WithEvents cbRegVal_VGA1AGCSet As System.Windows.Forms.ComboBox
-    Friend WithEvents lblRegName_KGAIN_B As System.Windows.Forms.Label
+    Friend WithEvents lblRegName_Enable As System.Windows.Forms.Label
     Friend WithEvents cbRegVal_GainMode As System.Windows.Forms.ComboBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents cbRegDig_VGA1AGCSet As System.Windows.Forms.ComboBox
@@ -998,7 +998,7 @@ Partial Class Form1
     Friend WithEvents cbRegDig_GainMode As System.Windows.Forms.ComboBox
     Friend WithEvents cbRegDig_Enable As System.Windows.Forms.ComboBox
     Friend WithEvents cbEnable As System.Windows.Forms.ComboBox
-    Friend WithEvents lblStandby As System.Windows.Forms.Label
+    Friend WithEvents lblEnable As System.Windows.Forms.Label
     Friend WithEvents cbGainMode As System.Windows.Forms.ComboBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents toolStrLblWebLink As System.Windows.Forms.ToolStripStatusLabel
